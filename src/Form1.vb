@@ -63,8 +63,8 @@ Public Class Form1
         TextBox4.ReadOnly = True
         TextBox5.ReadOnly = True
         TextBox6.ReadOnly = True
-        TextBox3.Text = FORM2_Y
-        TextBox4.Text = FORM2_X
+        TextBox3.Text = FORM2_X
+        TextBox4.Text = FORM2_Y
         TextBox5.Text = FORM2_SIZE_W
         TextBox6.Text = FORM2_SIZE_H
 
