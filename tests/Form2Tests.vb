@@ -8,7 +8,7 @@ Public Class Form2Tests
         Assert.True(Answer(DialogResult.OK))
         Assert.True(Answer(DialogResult.OK))
         Copied(f, "hello")
-        Xdotool("keydown ctrl sleep 0.2 key c sleep 0.2 key c sleep 0.3 keyup ctrl")
+        Xdotool(CtrlCTwice)
         Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of VALNONIX.Form2)().Count() = 2))
         For Each opened In OpenForms(Of VALNONIX.Form2)()
             Run(Sub()
@@ -22,10 +22,7 @@ Public Class Form2Tests
     Sub Closed_Form2_hands_its_place_and_size_to_Form1_and_the_next_Form2()
         Dim f = NewForm1()
         Run(Sub()
-                Dim first As New VALNONIX.Form2("about:blank")
-                first.Show()
-                first.Bounds = New Rectangle(100, 80, 500, 400)
-                first.Close()
+                CloseAt(New Rectangle(100, 80, 500, 400))
                 Assert.Equal({"100", "80", "500", "400"}, {f.TextBox3.Text, f.TextBox4.Text, f.TextBox5.Text, f.TextBox6.Text})
                 Dim second As New VALNONIX.Form2("about:blank")
                 second.Show()
@@ -38,11 +35,16 @@ Public Class Form2Tests
     Sub Form2_closed_off_the_screen_or_too_small_gives_back_the_default()
         Dim f = NewForm1()
         Run(Sub()
-                Dim moved As New VALNONIX.Form2("about:blank")
-                moved.Show()
-                moved.Bounds = New Rectangle(-30, 80, 40, 30)
-                moved.Close()
+                CloseAt(New Rectangle(-30, 80, 40, 30))
                 Assert.Equal({"5", "5", "760", "630"}, {f.TextBox3.Text, f.TextBox4.Text, f.TextBox5.Text, f.TextBox6.Text})
             End Sub)
+    End Sub
+
+    '//Form1 と同じく Form2 を開き、動かしてから閉じる
+    Private Shared Sub CloseAt(bounds As Rectangle)
+        Dim moved As New VALNONIX.Form2("about:blank")
+        moved.Show()
+        moved.Bounds = bounds
+        moved.Close()
     End Sub
 End Class

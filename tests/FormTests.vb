@@ -19,8 +19,10 @@ Public Class FormTests
         CloseForms()
         Dim info As New Diagnostics.ProcessStartInfo("mono", "VALNONIX.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
         info.EnvironmentVariables.Remove("MONO_LOG_DEST")
-        '//最小化にはウィンドウマネージャが要る
-        Using windowManager = Diagnostics.Process.Start("twm"), program = Diagnostics.Process.Start(info)
+        '//最小化にはウィンドウマネージャが要る（LC_ALL=C: フォントの警告を出させない）
+        Dim windowManagerInfo As New Diagnostics.ProcessStartInfo("twm") With {.UseShellExecute = False}
+        windowManagerInfo.EnvironmentVariables("LC_ALL") = "C"
+        Using windowManager = Diagnostics.Process.Start(windowManagerInfo), program = Diagnostics.Process.Start(info)
             Try
                 Const Title = """VALNONIX   Ver"""
                 Assert.Equal(0, Xdotool($"search --sync --onlyvisible --name {Title} mousemove --window %1 980 540 click 1"))

@@ -6,12 +6,9 @@ Public Class KeyTests
     Sub CtrlC_twice_searches_each_checked_site()
         Dim f = NewForm1()
         Copied(f, "hello")
-        Dim mark = LogMark()
-        Xdotool("keydown ctrl sleep 0.2 key c")
+        Xdotool("keydown ctrl sleep 0.2 keydown c")
         Assert.True(WaitFor(Function() f.TextBox1.Text = "hello"))
-        Xdotool("key c sleep 0.3 keyup ctrl")
-        Assert.Equal(2, AnswerAll())
-        Dim asked = Log(mark)
+        Dim asked = Press("keyup c sleep 0.2 key c sleep 0.3 keyup ctrl", 2)
         Assert.Contains("http://ejje.weblio.jp/content/hello", asked)
         '//2つ目のサイトからは、先のエラー表示が Ctrl+C を受けてクリップボードを書き換えていることがある
         Assert.Contains("https://www.google.co.jp/search?q=""""""", asked)
@@ -28,14 +25,11 @@ Public Class KeyTests
                 f.TextBox10.Text = "site:"
             End Sub)
         Copied(f, "hello")
-        Dim mark = LogMark()
-        Xdotool("keydown ctrl sleep 0.2 key c sleep 0.2 key c sleep 0.3 keyup ctrl")
-        Assert.Equal(2, AnswerAll())
-        Dim asked = Log(mark)
+        Dim asked = Press(CtrlCTwice, 2)
+        Assert.Contains("https://www.google.co.jp/search?q=intitle:パソコン hello", asked)
         '//引用符つきの URL は Mono のログでは空白までしか見えない
         Assert.Contains("https://www.google.co.jp/search?q=site:en.wikipedia.org", asked)
         Assert.DoesNotContain("site:en.wikipedia.org hello", asked)
-        Assert.Contains("https://www.google.co.jp/search?q=intitle:パソコン hello", asked)
     End Sub
 
     <Fact>
@@ -46,10 +40,7 @@ Public Class KeyTests
                 f.CheckBox6.Checked = True
             End Sub)
         Copied(f, "hello")
-        Dim mark = LogMark()
-        Xdotool("keydown ctrl sleep 0.2 key c sleep 0.3 keyup ctrl sleep 0.2 keydown shift sleep 0.3 keyup shift")
-        Assert.Equal(3, AnswerAll())
-        Dim asked = Log(mark)
+        Dim asked = Press("keydown ctrl sleep 0.2 key c sleep 0.3 keyup ctrl sleep 0.2 keydown shift sleep 0.3 keyup shift", 3)
         Assert.Contains("http://www.thesaurus.com/browse/hello?s=t", asked)
         Assert.Contains("http://eow.alc.co.jp/search?q=hello &ref=sa", asked)
         Assert.Contains("http://maps.google.co.jp/maps?hl=ja&q=hello&lr=lang_ja", asked)
@@ -57,18 +48,14 @@ Public Class KeyTests
 
     <Fact>
     Sub More_than_3_seconds_between_the_presses_starts_the_count_again()
-        Dim f = NewForm1()
-        Copied(f, "hello")
-        Xdotool("keydown ctrl sleep 0.2 key c sleep 3.2 key c sleep 0.3 keyup ctrl")
-        Assert.Equal(0, AnswerAll())
+        Copied(NewForm1(), "hello")
+        Press("keydown ctrl sleep 0.2 key c sleep 3.2 key c sleep 0.3 keyup ctrl", 0)
     End Sub
 
     <Fact>
     Sub Another_key_with_Ctrl_starts_the_count_again()
-        Dim f = NewForm1()
-        Copied(f, "hello")
-        Xdotool("keydown ctrl sleep 0.2 key c sleep 0.2 key v sleep 0.2 key c sleep 0.3 keyup ctrl")
-        Assert.Equal(0, AnswerAll())
+        Copied(NewForm1(), "hello")
+        Press("keydown ctrl sleep 0.2 key c sleep 0.2 key v sleep 0.2 key c sleep 0.3 keyup ctrl", 0)
     End Sub
 
     <Fact>
@@ -81,10 +68,7 @@ Public Class KeyTests
                 f.CheckBox15.Checked = True
             End Sub)
         Copied(f, "hello")
-        Dim mark = LogMark()
-        Xdotool("keydown ctrl sleep 0.2 key c sleep 0.2 key c sleep 0.3 keyup ctrl")
-        Assert.Equal(2, AnswerAll())
-        Dim asked = Log(mark)
+        Dim asked = Press(CtrlCTwice, 2)
         Assert.Contains("http://eowp.alc.co.jp/search?q=hello &ref=sa", asked)
         Assert.Contains("https://www.google.co.jp/search?q=", asked)
         Assert.DoesNotContain("search?q=""", asked)

@@ -125,6 +125,17 @@ Module Ui
         End Using
     End Function
 
+    '//Ctrl を押したまま C を2回
+    Public Const CtrlCTwice = "keydown ctrl sleep 0.2 key c sleep 0.2 key c sleep 0.3 keyup ctrl"
+
+    '//キーを押し、出たエラー表示（Mono では Process.Start が失敗する）の数を確かめて、その間の Mono のログを返す
+    Function Press(keys As String, errorBoxes As Integer) As String
+        Dim mark = LogMark()
+        Xdotool(keys)
+        Assert.Equal(errorBoxes, AnswerAll())
+        Return Log(mark)
+    End Function
+
     '//Mono のログ（MONO_LOG_DEST）のうち、mark 以降に書かれたもの
     Function Log(Optional mark As Long = 0) As String
         Using stream As New IO.FileStream(Environment.GetEnvironmentVariable("MONO_LOG_DEST"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
