@@ -17,7 +17,7 @@ Public Class FormTests
     <Fact>
     Sub Program_starts_Form1_設定完了_minimizes_it_and_完全終了_ends_it()
         CloseForms()
-        Dim info As New Diagnostics.ProcessStartInfo("mono", "VALNONIX.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        Dim info As New Diagnostics.ProcessStartInfo("mono", "VALNONIX.exe") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(GetType(VALNONIX.Form1).Assembly.Location)}
         info.EnvironmentVariables.Remove("MONO_LOG_DEST")
         '//最小化にはウィンドウマネージャが要る（LC_ALL=C: フォントの警告を出させない）
         Dim windowManagerInfo As New Diagnostics.ProcessStartInfo("twm") With {.UseShellExecute = False}
@@ -25,8 +25,11 @@ Public Class FormTests
         Using windowManager = Diagnostics.Process.Start(windowManagerInfo), program = Diagnostics.Process.Start(info)
             Try
                 Const Title = """VALNONIX   Ver"""
-                Assert.Equal(0, Xdotool($"search --sync --onlyvisible --name {Title} mousemove --window %1 980 540 click 1"))
+                '//設定完了（最小化）をクリック
+                Assert.True(WaitFor(Function() Xdotool($"search --onlyvisible --name {Title}") = 0, 20))
+                Xdotool($"search --name {Title} mousemove --window %1 980 540 click 1")
                 Assert.True(WaitFor(Function() Xdotool($"search --onlyvisible --name {Title}") <> 0))
+                '//元に戻して 完全終了 をクリック
                 Xdotool($"search --name {Title} windowmap --sync %1 mousemove --window %1 980 78 click 1")
                 Assert.True(program.WaitForExit(10000))
             Finally

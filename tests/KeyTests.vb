@@ -40,7 +40,9 @@ Public Class KeyTests
                 f.CheckBox6.Checked = True
             End Sub)
         Copied(f, "hello")
-        Dim asked = Press("keydown ctrl sleep 0.2 key c sleep 0.3 keyup ctrl sleep 0.2 keydown shift sleep 0.3 keyup shift", 3)
+        Xdotool("keydown ctrl sleep 0.2 key c sleep 0.3 keyup ctrl")
+        Assert.True(WaitFor(Function() f.TextBox1.Text = "hello"))
+        Dim asked = Press("keydown shift sleep 0.3 keyup shift", 3)
         Assert.Contains("http://www.thesaurus.com/browse/hello?s=t", asked)
         Assert.Contains("http://eow.alc.co.jp/search?q=hello &ref=sa", asked)
         Assert.Contains("http://maps.google.co.jp/maps?hl=ja&q=hello&lr=lang_ja", asked)

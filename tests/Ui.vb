@@ -10,6 +10,7 @@ Module Ui
         Dim ready As New Threading.ManualResetEvent(False)
         Dim uiContext As Threading.SynchronizationContext = Nothing
         Dim thread As New Threading.Thread(Sub()
+                                               '//Control を作ると、このスレッドに WindowsFormsSynchronizationContext が入る
                                                Dim marshal As New Control()
                                                uiContext = Threading.SynchronizationContext.Current
                                                ready.Set()
@@ -137,7 +138,7 @@ Module Ui
     End Function
 
     '//Mono のログ（MONO_LOG_DEST）のうち、mark 以降に書かれたもの
-    Function Log(Optional mark As Long = 0) As String
+    Function Log(mark As Long) As String
         Using stream As New IO.FileStream(Environment.GetEnvironmentVariable("MONO_LOG_DEST"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
             stream.Position = mark
             Return New IO.StreamReader(stream).ReadToEnd()
