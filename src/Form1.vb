@@ -17,6 +17,8 @@ Public Class Form1
     Dim endDt_Alt As DateTime
     Dim ts_Alt As TimeSpan
     Private FORM1_k_js As String
+    'モード選択でチェックを変えている間は 検索指定モード にしない
+    Dim mode_preset As Boolean
 
     Public Sub New()
         ' この呼び出しはデザイナーで必要です。
@@ -206,7 +208,7 @@ Public Class Form1
                                 If CheckBox11.Checked = True Then
                                     If TextBox9.TextLength > 8 Then
                                         Try
-                                            System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox9.Text + " " + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                            System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox9.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
 
                                             foo_count = 0
                                             TextBox1.Text = ""
@@ -215,13 +217,13 @@ Public Class Form1
                                             MessageBox.Show("エラーが発生しました！")
                                         End Try
                                     End If
-                                    If TextBox8.TextLength > 8 Then
+                                    If TextBox8.TextLength > 5 Then
                                         Try
                                             If TextBox8.Text.Substring(0, 5) = "site:" And CheckBox14.Checked = True Then
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox8.Text + " """ + """" + """" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox8.Text + " """ + """" + """" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
 
                                             Else
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox8.Text + " " + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox8.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
                                             foo_count = 0
@@ -232,13 +234,13 @@ Public Class Form1
                                         End Try
 
                                     End If
-                                    If TextBox7.TextLength > 8 Then
+                                    If TextBox7.TextLength > 5 Then
                                         Try
                                             If TextBox7.Text.Substring(0, 5) = "site:" And CheckBox14.Checked = True Then
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox7.Text + " """ + """" + """" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox7.Text + " """ + """" + """" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
 
                                             Else
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox7.Text + " " + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox7.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
                                             foo_count = 0
@@ -248,13 +250,13 @@ Public Class Form1
                                             MessageBox.Show("エラーが発生しました！")
                                         End Try
                                     End If
-                                    If TextBox10.TextLength > 8 Then
+                                    If TextBox10.TextLength > 5 Then
                                         Try
                                             If TextBox10.Text.Substring(0, 5) = "site:" And CheckBox14.Checked = True Then
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox10.Text + " """ + """" + """" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox10.Text + " """ + """" + """" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
 
                                             Else
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox10.Text + " " + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox10.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
                                             foo_count = 0
@@ -268,7 +270,7 @@ Public Class Form1
                                 If CheckBox3.Checked = True Then
                                     If CheckBox11.Checked = True Then
                                         Try
-                                            System.Diagnostics.Process.Start("http://ejje.weblio.jp/content/" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                            System.Diagnostics.Process.Start("http://ejje.weblio.jp/content/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             foo_count = 0
                                             TextBox1.Text = ""
 
@@ -278,7 +280,7 @@ Public Class Form1
                                         End Try
                                     Else
                                         Try
-                                            Dim secondForm2 As New Form2("http://ejje.weblio.jp/content/" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                            Dim secondForm2 As New Form2("http://ejje.weblio.jp/content/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             secondForm2.Show()
                                             foo_count = 0
                                             TextBox1.Text = ""
@@ -294,9 +296,9 @@ Public Class Form1
                                     If CheckBox11.Checked = True Then
                                         Try
                                             If CheckBox15.Checked = True Then
-                                                System.Diagnostics.Process.Start("http://eowp.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                                System.Diagnostics.Process.Start("http://eowp.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                             Else
-                                                System.Diagnostics.Process.Start("http://eow.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                                System.Diagnostics.Process.Start("http://eow.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                             End If
 
                                             foo_count = 0
@@ -309,10 +311,10 @@ Public Class Form1
                                     Else
                                         Try
                                             If CheckBox15.Checked = True Then
-                                                Dim secondForm2 As New Form2("http://eowp.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                                Dim secondForm2 As New Form2("http://eowp.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                                 secondForm2.Show()
                                             Else
-                                                Dim secondForm2 As New Form2("http://eow.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                                Dim secondForm2 As New Form2("http://eow.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                                 secondForm2.Show()
                                             End If
 
@@ -330,9 +332,9 @@ Public Class Form1
                                     If CheckBox11.Checked = True Then
                                         Try
                                             If CheckBox14.Checked = True Then
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + """" + """" + """" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + """" + """" + """" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
                                             Else
-                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                                System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
                                             foo_count = 0
@@ -345,10 +347,10 @@ Public Class Form1
                                     Else
                                         Try
                                             If CheckBox14.Checked = True Then
-                                                Dim secondForm2 As New Form2("https://www.google.co.jp/search?q=" + """" + """" + """" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
+                                                Dim secondForm2 As New Form2("https://www.google.co.jp/search?q=" + """" + """" + """" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + """" + """" + """")
                                                 secondForm2.Show()
                                             Else
-                                                Dim secondForm2 As New Form2("https://www.google.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
+                                                Dim secondForm2 As New Form2("https://www.google.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                                 secondForm2.Show()
                                             End If
 
@@ -383,7 +385,7 @@ Public Class Form1
 
                         If CheckBox11.Checked = True Then
                             Try
-                                System.Diagnostics.Process.Start("http://www.thesaurus.com/browse/" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "?s=t")
+                                System.Diagnostics.Process.Start("http://www.thesaurus.com/browse/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "?s=t")
 
                                 foo_count = 0
                                 TextBox1.Text = ""
@@ -394,7 +396,7 @@ Public Class Form1
                             End Try
                         Else
                             Try
-                                Dim secondForm2 As New Form2("http://www.thesaurus.com/browse/" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "?s=t")
+                                Dim secondForm2 As New Form2("http://www.thesaurus.com/browse/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "?s=t")
                                 secondForm2.Show()
                                 foo_count = 0
                                 TextBox1.Text = ""
@@ -410,9 +412,9 @@ Public Class Form1
                             Try
                                 '英辞郎
                                 If CheckBox15.Checked = True Then
-                                    System.Diagnostics.Process.Start("http://eowp.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                    System.Diagnostics.Process.Start("http://eowp.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                 Else
-                                    System.Diagnostics.Process.Start("http://eow.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                    System.Diagnostics.Process.Start("http://eow.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                 End If
 
                                 foo_count = 0
@@ -426,10 +428,10 @@ Public Class Form1
                             Try
                                 '英辞郎
                                 If CheckBox15.Checked = True Then
-                                    Dim secondForm2 As New Form2("http://eowp.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                    Dim secondForm2 As New Form2("http://eowp.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                     secondForm2.Show()
                                 Else
-                                    Dim secondForm2 As New Form2("http://eow.alc.co.jp/search?q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
+                                    Dim secondForm2 As New Form2("http://eow.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                     secondForm2.Show()
                                 End If
 
@@ -446,7 +448,7 @@ Public Class Form1
                         If CheckBox11.Checked = True Then
                             Try
                                 'マップ検索（βテスト）
-                                System.Diagnostics.Process.Start("http://maps.google.co.jp/maps?hl=ja&q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "&lr=lang_ja&um=1&ie=UTF-8&sa=N&tab=wl&z=15")
+                                System.Diagnostics.Process.Start("http://maps.google.co.jp/maps?hl=ja&q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "&lr=lang_ja&um=1&ie=UTF-8&sa=N&tab=wl&z=15")
                                 foo_count = 0
                                 TextBox1.Text = ""
 
@@ -457,7 +459,7 @@ Public Class Form1
                         Else
                             Try
                                 'マップ検索（βテスト）
-                                Dim secondForm2 As New Form2("http://maps.google.co.jp/maps?hl=ja&q=" + Uri.EscapeUriString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "&lr=lang_ja&um=1&ie=UTF-8&sa=N&tab=wl&z=15")
+                                Dim secondForm2 As New Form2("http://maps.google.co.jp/maps?hl=ja&q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "&lr=lang_ja&um=1&ie=UTF-8&sa=N&tab=wl&z=15")
                                 secondForm2.Show()
                                 foo_count = 0
                                 TextBox1.Text = ""
@@ -505,6 +507,7 @@ Public Class Form1
         CheckBox13.Visible = False
         CheckBox6.Visible = True
 
+        mode_preset = True
         Select Case ComboBox1.Text
             Case "【キーボード】「Google」「weblio英和」【Shift】「英辞郎」"
                 Label11.Visible = False
@@ -603,10 +606,11 @@ Public Class Form1
                 CheckBox5.Checked = False
                 CheckBox6.Checked = True
         End Select
+        mode_preset = False
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
-        ComboBox1.Text = "検索指定モード"
+        If Not mode_preset Then ComboBox1.Text = "検索指定モード"
         If CheckBox2.Checked = False Then
             CheckBox14.Visible = False
         Else
@@ -616,11 +620,11 @@ Public Class Form1
     End Sub
 
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
-        ComboBox1.Text = "検索指定モード"
+        If Not mode_preset Then ComboBox1.Text = "検索指定モード"
     End Sub
 
     Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox4.CheckedChanged
-        ComboBox1.Text = "検索指定モード"
+        If Not mode_preset Then ComboBox1.Text = "検索指定モード"
         If CheckBox4.Checked = False Then
             CheckBox15.Visible = False
         Else
@@ -630,11 +634,11 @@ Public Class Form1
     End Sub
 
     Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox5.CheckedChanged
-        ComboBox1.Text = "検索指定モード"
+        If Not mode_preset Then ComboBox1.Text = "検索指定モード"
     End Sub
 
     Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox6.CheckedChanged
-        ComboBox1.Text = "検索指定モード"
+        If Not mode_preset Then ComboBox1.Text = "検索指定モード"
     End Sub
 
     Private Sub CheckBox11_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox11.CheckedChanged
@@ -698,6 +702,7 @@ Public Class Form1
             ComboBox2.Visible = False
             ComboBox3.Visible = False
             ComboBox4.Visible = False
+            ComboBox5.Visible = False
 
             MsgBox("独自フォームはメイン画面と右側拡張画面を想定してます" & vbCrLf & "画面の終了位置によっては既定位置に戻します！" & vbCrLf &
                "独自フォーム右上 [ × ] で閉じる → 位置とサイズを自動記憶（アプリ終了時この位置とサイズは保存されません）" & vbCrLf & vbCrLf &
@@ -729,6 +734,7 @@ Public Class Form1
             ComboBox2.Visible = True
             ComboBox3.Visible = True
             ComboBox4.Visible = True
+            ComboBox5.Visible = True
         End If
     End Sub
 

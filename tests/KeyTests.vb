@@ -5,30 +5,32 @@ Public Class KeyTests
     <Fact>
     Sub CtrlC_twice_searches_each_checked_site()
         Dim f = NewForm1()
-        Copied(f, "hello")
+        Copied(f, "C#")
         Xdotool("keydown ctrl sleep 0.2 keydown c")
-        Assert.True(WaitFor(Function() f.TextBox1.Text = "hello"))
+        Assert.True(WaitFor(Function() f.TextBox1.Text = "C#"))
         Dim asked = Press("keyup c sleep 0.2 key c sleep 0.3 keyup ctrl", 2)
-        Assert.Contains("http://ejje.weblio.jp/content/hello", asked)
+        Assert.Contains("http://ejje.weblio.jp/content/C%23", asked)
         '//2つ目のサイトからは、先のエラー表示が Ctrl+C を受けてクリップボードを書き換えていることがある
         Assert.Contains("https://www.google.co.jp/search?q=""""""", asked)
     End Sub
 
     <Fact>
-    Sub Extended_search_asks_Google_once_per_operator_box_longer_than_8()
+    Sub Extended_search_asks_Google_once_per_filled_operator_box()
         Dim f = NewForm1()
         Run(Sub()
                 f.CheckBox2.Checked = False
                 f.CheckBox3.Checked = False
                 f.TextBox7.Text = "site:en.wikipedia.org"
+                f.TextBox8.Text = "site:"
                 f.TextBox9.Text = "intitle:パソコン"
-                f.TextBox10.Text = "site:"
+                f.ComboBox5.SelectedIndex = 4
             End Sub)
         Copied(f, "hello")
-        Dim asked = Press(CtrlCTwice, 2)
+        Dim asked = Press(CtrlCTwice, 3)
         Assert.Contains("https://www.google.co.jp/search?q=intitle:パソコン hello", asked)
         '//引用符つきの URL は Mono のログでは空白までしか見えない
         Assert.Contains("https://www.google.co.jp/search?q=site:en.wikipedia.org", asked)
+        Assert.Contains("https://www.google.co.jp/search?q=site:gov", asked)
         Assert.DoesNotContain("site:en.wikipedia.org hello", asked)
     End Sub
 
