@@ -10,7 +10,6 @@
 #include <X11/extensions/record.h>
 #include <pthread.h>
 #include <stdint.h>
-#include <stdlib.h>
 
 #define WM_KEYDOWN 0x100
 #define WM_KEYUP 0x101
@@ -23,14 +22,15 @@ typedef struct {
     uintptr_t dwExtraInfo;
 } KBDLLHOOKSTRUCT;
 
-typedef struct {
-    HOOKPROC proc;
+/* プロセスのフックはすべて一つの記録スレッドから順に呼ぶ */
+static struct {
+    HOOKPROC procs[64];
+    int count;
     Display *ctrl, *data;
     XRecordContext context;
-} Hook;
+} hooks;
 
 typedef struct {
-    Hook *hook;
     uintptr_t message;
     KBDLLHOOKSTRUCT kb;
 } Call;
@@ -55,19 +55,19 @@ static uint32_t virtual_key(KeySym sym)
 static void *call_hook(void *arg)
 {
     Call *call = arg;
-    call->hook->proc(0, call->message, (intptr_t)&call->kb);
+    for (int i = 0; i < hooks.count; i++)
+        hooks.procs[i](0, call->message, (intptr_t)&call->kb);
     return NULL;
 }
 
 static void on_record(XPointer closure, XRecordInterceptData *data)
 {
-    Hook *hook = (Hook *)closure;
     xEvent *event = (xEvent *)data->data;
     int type = data->category == XRecordFromServer ? event->u.u.type & 0x7f : 0;
     if (type == KeyPress || type == KeyRelease) {
-        Call call = { hook, type == KeyPress ? WM_KEYDOWN : WM_KEYUP, { 0 } };
+        Call call = { type == KeyPress ? WM_KEYDOWN : WM_KEYUP, { 0 } };
         pthread_t thread;
-        call.kb.vkCode = virtual_key(XkbKeycodeToKeysym(hook->ctrl, event->u.u.detail, 0, 0));
+        call.kb.vkCode = virtual_key(XkbKeycodeToKeysym(hooks.ctrl, event->u.u.detail, 0, 0));
         call.kb.scanCode = event->u.u.detail;
         call.kb.flags = type == KeyRelease ? LLKHF_UP : 0;
         call.kb.time = event->u.keyButtonPointer.time;
@@ -79,31 +79,33 @@ static void on_record(XPointer closure, XRecordInterceptData *data)
 
 static void *record(void *arg)
 {
-    Hook *hook = arg;
-    XRecordEnableContext(hook->data, hook->context, on_record, (XPointer)hook);
+    XRecordEnableContext(hooks.data, hooks.context, on_record, NULL);
     return NULL;
 }
 
 void *SetWindowsHookExW(int idHook, HOOKPROC lpfn, void *hmod, uint32_t dwThreadId)
 {
-    Hook *hook = calloc(1, sizeof *hook);
     XRecordClientSpec clients = XRecordAllClients;
     XRecordRange *range;
     pthread_t thread;
 
-    if (!hook || !(hook->ctrl = XOpenDisplay(NULL)) || !(hook->data = XOpenDisplay(NULL)))
+    if (hooks.count == 64)
         return NULL;
-    hook->proc = lpfn;
-    range = XRecordAllocRange();
-    range->device_events.first = KeyPress;
-    range->device_events.last = KeyRelease;
-    hook->context = XRecordCreateContext(hook->ctrl, 0, &clients, 1, &range, 1);
-    XFree(range);
-    XSync(hook->ctrl, False);
-    if (!hook->context || pthread_create(&thread, NULL, record, hook) != 0)
-        return NULL;
-    pthread_detach(thread);
-    return hook;
+    if (!hooks.context) {
+        if (!(hooks.ctrl = XOpenDisplay(NULL)) || !(hooks.data = XOpenDisplay(NULL)))
+            return NULL;
+        range = XRecordAllocRange();
+        range->device_events.first = KeyPress;
+        range->device_events.last = KeyRelease;
+        hooks.context = XRecordCreateContext(hooks.ctrl, 0, &clients, 1, &range, 1);
+        XFree(range);
+        XSync(hooks.ctrl, False);
+        if (!hooks.context || pthread_create(&thread, NULL, record, NULL) != 0)
+            return NULL;
+        pthread_detach(thread);
+    }
+    hooks.procs[hooks.count] = lpfn;
+    return &hooks.procs[hooks.count++];
 }
 
 intptr_t CallNextHookEx(void *hhk, int nCode, uintptr_t wParam, intptr_t lParam)
