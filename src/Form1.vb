@@ -1,10 +1,10 @@
 Imports VALNONIX.KeyboardHooker
 
 Public Class Form1
-    Dim foo_count As Integer
-    Dim foo2_count As Integer
-    Dim foo3_count As Integer
-    Dim foo_alt_count As Integer
+    Dim copy_count As Integer
+    Dim copy2_count As Integer
+    Dim copy3_count As Integer
+    Dim copy_alt_count As Integer
     Dim W_URL As String
     Dim FORM2_X As Integer
     Dim FORM2_Y As Integer
@@ -25,10 +25,10 @@ Public Class Form1
         InitializeComponent()
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
         Clipboard.Clear()
-        foo_count = 0
-        foo2_count = 0
-        foo3_count = 0
-        foo_alt_count = 0
+        copy_count = 0
+        copy2_count = 0
+        copy3_count = 0
+        copy_alt_count = 0
         W_URL = ""
 
         '//独自フォームの位置とサイズを記憶(アプリ終了時この位置とサイズは保存されません)
@@ -188,29 +188,29 @@ Public Class Form1
             Case Keys.Control
                 Select Case e.vkCode
                     Case &H43
-                        foo_count += 1
+                        copy_count += 1
                         Label1.Text = "Copy"
 
-                        If foo_count = 1 Then
+                        If copy_count = 1 Then
                             startDt = DateTime.Now
                         End If
-                        If foo_count > 1 Then
+                        If copy_count > 1 Then
                             endDt = DateTime.Now
                             ts = endDt - startDt
                             If ts.TotalMilliseconds > 3000 Then
-                                foo_count = 0
+                                copy_count = 0
                             End If
                         End If
 
                         If Clipboard.ContainsText Then
                             TextBox1.Text = Clipboard.GetText
-                            If foo_count > 1 Then
+                            If copy_count > 1 Then
                                 If CheckBox11.Checked = True Then
                                     If TextBox9.TextLength > 8 Then
                                         Try
                                             System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox9.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
                                             System.Threading.Thread.Sleep(500)
                                         Catch
@@ -226,7 +226,7 @@ Public Class Form1
                                                 System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox8.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
                                             System.Threading.Thread.Sleep(500)
                                         Catch
@@ -243,7 +243,7 @@ Public Class Form1
                                                 System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox7.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
                                             System.Threading.Thread.Sleep(500)
                                         Catch
@@ -259,7 +259,7 @@ Public Class Form1
                                                 System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + TextBox10.Text + " " + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
                                             System.Threading.Thread.Sleep(500)
                                         Catch
@@ -271,7 +271,7 @@ Public Class Form1
                                     If CheckBox11.Checked = True Then
                                         Try
                                             System.Diagnostics.Process.Start("http://ejje.weblio.jp/content/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
 
                                             System.Threading.Thread.Sleep(500)
@@ -282,7 +282,7 @@ Public Class Form1
                                         Try
                                             Dim secondForm2 As New Form2("http://ejje.weblio.jp/content/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             secondForm2.Show()
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
 
                                             System.Threading.Thread.Sleep(500)
@@ -301,7 +301,7 @@ Public Class Form1
                                                 System.Diagnostics.Process.Start("http://eow.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
 
                                             System.Threading.Thread.Sleep(500)
@@ -318,7 +318,7 @@ Public Class Form1
                                                 secondForm2.Show()
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
 
                                             System.Threading.Thread.Sleep(500)
@@ -337,7 +337,7 @@ Public Class Form1
                                                 System.Diagnostics.Process.Start("https://www.google.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()))
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
 
                                             System.Threading.Thread.Sleep(500)
@@ -354,7 +354,7 @@ Public Class Form1
                                                 secondForm2.Show()
                                             End If
 
-                                            foo_count = 0
+                                            copy_count = 0
                                             TextBox1.Text = ""
 
                                             System.Threading.Thread.Sleep(500)
@@ -366,20 +366,20 @@ Public Class Form1
                             End If
                         End If
                     Case Else
-                        foo_count = 0
+                        copy_count = 0
                         TextBox1.Text = ""
                 End Select
 
             Case Keys.Shift
-                If foo_count > 0 Then
+                If copy_count > 0 Then
                     endDt = DateTime.Now
                     ts = endDt - startDt
                     If ts.TotalMilliseconds > 3000 Then
-                        foo_count = 0
+                        copy_count = 0
                     End If
                 End If
                 Label1.Text = "Shift"
-                If foo_count > 0 Then
+                If copy_count > 0 Then
 
                     If CheckBox1.Checked Then
 
@@ -387,7 +387,7 @@ Public Class Form1
                             Try
                                 System.Diagnostics.Process.Start("http://www.thesaurus.com/browse/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "?s=t")
 
-                                foo_count = 0
+                                copy_count = 0
                                 TextBox1.Text = ""
 
                                 System.Threading.Thread.Sleep(500)
@@ -398,7 +398,7 @@ Public Class Form1
                             Try
                                 Dim secondForm2 As New Form2("http://www.thesaurus.com/browse/" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "?s=t")
                                 secondForm2.Show()
-                                foo_count = 0
+                                copy_count = 0
                                 TextBox1.Text = ""
 
                                 System.Threading.Thread.Sleep(500)
@@ -417,7 +417,7 @@ Public Class Form1
                                     System.Diagnostics.Process.Start("http://eow.alc.co.jp/search?q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + " &ref=sa")
                                 End If
 
-                                foo_count = 0
+                                copy_count = 0
                                 TextBox1.Text = ""
 
                                 System.Threading.Thread.Sleep(500)
@@ -435,7 +435,7 @@ Public Class Form1
                                     secondForm2.Show()
                                 End If
 
-                                foo_count = 0
+                                copy_count = 0
                                 TextBox1.Text = ""
 
                                 System.Threading.Thread.Sleep(500)
@@ -449,7 +449,7 @@ Public Class Form1
                             Try
                                 'マップ検索（βテスト）
                                 System.Diagnostics.Process.Start("http://maps.google.co.jp/maps?hl=ja&q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "&lr=lang_ja&um=1&ie=UTF-8&sa=N&tab=wl&z=15")
-                                foo_count = 0
+                                copy_count = 0
                                 TextBox1.Text = ""
 
                                 System.Threading.Thread.Sleep(500)
@@ -461,7 +461,7 @@ Public Class Form1
                                 'マップ検索（βテスト）
                                 Dim secondForm2 As New Form2("http://maps.google.co.jp/maps?hl=ja&q=" + Uri.EscapeDataString(Clipboard.GetText.Replace("&", "＆").Replace("+", "＋").Trim()) + "&lr=lang_ja&um=1&ie=UTF-8&sa=N&tab=wl&z=15")
                                 secondForm2.Show()
-                                foo_count = 0
+                                copy_count = 0
                                 TextBox1.Text = ""
 
                                 System.Threading.Thread.Sleep(500)
