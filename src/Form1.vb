@@ -178,7 +178,7 @@ Public Class Form1
 
     Private WithEvents KeyboardHooker1 As New KeyboardHooker
 
-    Public Sub KeybordHooker1_KeyDown(ByVal sender As Object, ByVal e As KeyBoardHookerEventArgs) Handles KeyboardHooker1.KeyDown
+    Public Sub KeyboardHooker1_KeyDown(ByVal sender As Object, ByVal e As KeyboardHookerEventArgs) Handles KeyboardHooker1.KeyDown
 
         Label1.Text = e.vkCode
 

@@ -1,12 +1,12 @@
 'グローバル低レベルキーボードフック（キーが押されるたびに KeyDown を発生）
 Public Class KeyboardHooker
 
-    Public Class KeyBoardHookerEventArgs
+    Public Class KeyboardHookerEventArgs
         Inherits EventArgs
         Public vkCode As Integer
     End Class
 
-    Public Event KeyDown(ByVal sender As Object, ByVal e As KeyBoardHookerEventArgs)
+    Public Event KeyDown(ByVal sender As Object, ByVal e As KeyboardHookerEventArgs)
 
     Private Delegate Function HookProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
 
@@ -32,7 +32,7 @@ Public Class KeyboardHooker
     Private Function HookCallback(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
         If nCode >= 0 AndAlso (wParam.ToInt32() = WM_KEYDOWN OrElse wParam.ToInt32() = WM_SYSKEYDOWN) Then
             '//KBDLLHOOKSTRUCT の先頭が vkCode
-            Dim e As New KeyBoardHookerEventArgs With {.vkCode = Runtime.InteropServices.Marshal.ReadInt32(lParam)}
+            Dim e As New KeyboardHookerEventArgs With {.vkCode = Runtime.InteropServices.Marshal.ReadInt32(lParam)}
             If context Is Nothing Then
                 RaiseEvent KeyDown(Me, e)
             Else
