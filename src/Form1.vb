@@ -187,7 +187,7 @@ Public Class Form1
 
             Case Keys.Control
                 Select Case e.vkCode
-                    Case &H43
+                    Case Keys.C
                         copy_count += 1
                         Label1.Text = "Copy"
 
